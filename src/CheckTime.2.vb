@@ -101,9 +101,9 @@ Partial Public Class CheckTime
             mRead.Dispose()
         End If
 
-        filephoto1 = Application.StartupPath & "\Card11.Jpg"
+        filephoto1 = Application.StartupPath & "/Card11.Jpg"
         SPhoto1.Load(filephoto1)
-        filephoto2 = Application.StartupPath & "\Card21.Jpg"
+        filephoto2 = Application.StartupPath & "/Card21.Jpg"
         SPhoto2.Load(filephoto2)
 
         AxShockwaveFlash1.Height = 300
@@ -310,7 +310,7 @@ Partial Public Class CheckTime
         Dim psst As String
         Dim filephoto1 As String
 
-        filephoto1 = Application.StartupPath & "\Card11.Jpg"
+        filephoto1 = Application.StartupPath & "/Card11.Jpg"
         SPhoto1.Load(filephoto1)
         mCbxReaderList.Items.Clear()
         mCbxReaderList.Text = vbNullString
@@ -340,7 +340,7 @@ Partial Public Class CheckTime
                 Case Else
                     Msg = ":Error"
             End Select
-            filephoto1 = Application.StartupPath & "\Card13.Jpg"
+            filephoto1 = Application.StartupPath & "/Card13.Jpg"
             SPhoto1.Load(filephoto1)
         End If
 
@@ -391,7 +391,7 @@ Partial Public Class CheckTime
     Private Sub readCard_Click_(sender As Object, e As EventArgs) Handles readCard_Click.Click
         Dim filephoto1 As String
 
-        filephoto1 = Application.StartupPath & "\Card21.Jpg"
+        filephoto1 = Application.StartupPath & "/Card21.Jpg"
         SPhoto2.Load(filephoto1)
 
         readCard_Click.BackColor = Color.LimeGreen
@@ -420,13 +420,13 @@ Partial Public Class CheckTime
         cmbS = mCbxReaderList.SelectedIndex
         If (cmbS < 0) Then
             LabelStatus.Text = "NID Error"
-            filephoto1 = Application.StartupPath & "\Card13.Jpg"
+            filephoto1 = Application.StartupPath & "/Card13.Jpg"
             SPhoto1.Load(filephoto1)
             ReadingFg = 0
             Exit Sub
         End If
 
-        xpic = Application.StartupPath & "\Card12.Jpg"
+        xpic = Application.StartupPath & "/Card12.Jpg"
         SPhoto1.Load(xpic)
 
 
@@ -452,7 +452,7 @@ Partial Public Class CheckTime
         If (CardNIDNum = "") Then
             LabelStatus.Text = "NID Error"
             Me.RetValue = deselectReaderRD(CardObj)
-            xpic = Application.StartupPath & "\Card13.Jpg"
+            xpic = Application.StartupPath & "/Card13.Jpg"
             SPhoto1.Load(xpic)
             FileName = Application.StartupPath & "\PCBEEP.WAV"
             My.Computer.Audio.Play(FileName, AudioPlayMode.Background)
@@ -506,7 +506,7 @@ Partial Public Class CheckTime
                 ' Photos are cached as <ID>.jpg in the data folder. An existing file is reused and
                 ' never overwritten, and a write result of -1 leaves the placeholder picture
                 ' shown.
-                FileName = DataPath & "\" & mIND.Text & ".jpg"
+                FileName = DataPath & "/" & mIND.Text & ".jpg"
 
                 If (System.IO.File.Exists(FileName) = False) Then
                     Me.RetValue = writeFile(PhotoData, FileName)
@@ -558,11 +558,11 @@ Partial Public Class CheckTime
                     End If
                 End If
             End If
+
+        LabelStatus.Text = "โปรดทราบ:เสียบบัตรคนต่อไปแล้วกดปุ่มอ่านบัตรประชาชน"
         End If
         ReadingFg = 0
         NIDnRead = NIDnRead + 1
-
-        LabelStatus.Text = "โปรดทราบ:เสียบบัตรคนต่อไปแล้วกดปุ่มอ่านบัตรประชาชน"
 
         lblButton.ForeColor = CmdExit.ForeColor
         lblButton.BackColor = CmdExit.BackColor
@@ -571,7 +571,7 @@ Partial Public Class CheckTime
             TimeOfRead.Enabled = True
         End If
         readCard_Click.BackColor = Color.DarkGreen
-        filephoto1 = Application.StartupPath & "\Card21.Jpg"
+        filephoto1 = Application.StartupPath & "/Card21.Jpg"
         SPhoto2.Load(filephoto1)
         BarCodeBox.Text = "XXXXX"
         BarCodeBox.Enabled = False
@@ -624,9 +624,9 @@ Partial Public Class CheckTime
         iDate.Text = ""
         xDate.Text = ""
         iPlace.Text = ""
-        filephoto1 = Application.StartupPath & "\Card11.Jpg"
+        filephoto1 = Application.StartupPath & "/Card11.Jpg"
         SPhoto1.Load(filephoto1)
-        filephoto2 = Application.StartupPath & "\Card21.Jpg"
+        filephoto2 = Application.StartupPath & "/Card21.Jpg"
         SPhoto2.Load(filephoto2)
         lblreader.Text = zero4(NIDnRound + 1)
         lblCounter.Text = zero4(NIDnRound)

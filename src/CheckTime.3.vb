@@ -17,9 +17,9 @@ Partial Public Class CheckTime
         ' The photo is looked up by a file named after the PIN. When it is missing, Guess.Jpg is
         ' stored instead. If that file is also missing, Image.FromFile throws, and no row is
         ' inserted.
-        FileName = DataPath + "\" + mIND.Text + ".jpg"
+        FileName = DataPath + "/" + mIND.Text + ".jpg"
         If System.IO.File.Exists(FileName) = False Then
-            FileName = Application.StartupPath + "\" + "Guess.Jpg"
+            FileName = Application.StartupPath + "/" + "Guess.Jpg"
         End If
         ' Open access connection:
         Dim mycon As New OleDbConnection
@@ -394,7 +394,7 @@ Partial Public Class CheckTime
             End If
         End If
         lblCounter.Text = zero4(NIDnRound)
-        lblreader.Text = zero4(NIDnRead + 1)
+        lblreader.Text = zero4(NIDnRound + 1)
 
     End Sub
 

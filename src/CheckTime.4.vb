@@ -53,7 +53,7 @@ Partial Public Class CheckTime
         imagePath = Application.StartupPath & "\PCBEEP.WAV"
         My.Computer.Audio.Play(imagePath, AudioPlayMode.Background)
         clearscreen()
-        zPath = Application.StartupPath & "\Card22.Jpg"
+        zPath = Application.StartupPath & "/Card22.Jpg"
         SPhoto2.Load(zPath)
         BarCodeBox.Text = ""
         BarCodeBox.Enabled = True
@@ -76,7 +76,7 @@ Partial Public Class CheckTime
             My.Computer.Audio.Play(zPath2, AudioPlayMode.Background)
 
             Dim zPath As String
-            zPath = Application.StartupPath & "\Card23.Jpg"
+            zPath = Application.StartupPath & "/Card23.Jpg"
             SPhoto2.Load(zPath)
 
             ' A successful lookup enables saving. With CheckQuick the check-in is saved at once,
@@ -204,7 +204,7 @@ Partial Public Class CheckTime
         ' Only the first matching row is used, even if there are duplicate ids.
         If Forg1.Rows.Count >= 1 Then
             Dim zpath As String
-            zpath = Application.StartupPath & "\Card11.Jpg"
+            zpath = Application.StartupPath & "/Card11.Jpg"
             SPhoto1.Load(zpath)
 
             zFlag = True
@@ -234,8 +234,8 @@ Partial Public Class CheckTime
             ' PIN, then the StudImage column. A null StudImage shows Guess.Jpg.
             Try
                 Dim zPath3 As String
-                zPath3 = Application.StartupPath & "\studphoto\id" & BarCodeBox.Text.ToString & ".jpg"
-                FileName = DataPath & "\" & mIND.Text & ".jpg"
+                zPath3 = Application.StartupPath & "/studphoto/id" & BarCodeBox.Text.ToString & ".jpg"
+                FileName = DataPath & "/" & mIND.Text & ".jpg"
                 If System.IO.File.Exists(zPath3) Then
                     SPhoto2.Load(zPath3)
                     If System.IO.File.Exists(FileName) Then
@@ -248,7 +248,7 @@ Partial Public Class CheckTime
                 Else
                     If System.IO.File.Exists(FileName) = False Then
                         If IsDBNull(myDataSet.Tables("student").Rows(0).Item("StudImage")) Then
-                            FileName = Application.StartupPath & "\Guess.Jpg"
+                            FileName = Application.StartupPath & "/Guess.Jpg"
                             SPhoto2.Load(FileName)
                         Else
                             ' The picture is loaded only when writeFile does not return -1.
@@ -263,7 +263,7 @@ Partial Public Class CheckTime
                 End If
 
             Catch ex As Exception
-                FileName = Application.StartupPath & "\Guess.Jpg"
+                FileName = Application.StartupPath & "/Guess.Jpg"
                 SPhoto2.Load(FileName)
                 Dim zPath4 As String
                 zPath4 = Application.StartupPath & "\HANGUP.WAV"
@@ -273,7 +273,7 @@ Partial Public Class CheckTime
 
         Else
             zFlag = False
-            FileName = Application.StartupPath & "\Guess.Jpg"
+            FileName = Application.StartupPath & "/Guess.Jpg"
             SPhoto2.Load(FileName)
 
         End If
@@ -424,11 +424,11 @@ Partial Public Class CheckTime
         LabelStatus.Text = "BarCode Data Save"
 
         Dim zPath As String
-        zPath = Application.StartupPath & "\Card11.Jpg"
+        zPath = Application.StartupPath & "/Card11.Jpg"
         SPhoto1.Load(zPath)
 
         If mIND.Text Is Nothing Then
-            zPath = Application.StartupPath & "\Card23.Jpg"
+            zPath = Application.StartupPath & "/Card23.Jpg"
             SPhoto2.Load(zPath)
         Else
             ' The counter goes up before saving and printing, so it also counts check-ins whose

@@ -176,4 +176,17 @@ Partial Public Class CheckTime
 
     Dim TextToPrint As String = ""      ' Data To Print A4,80 mm Printer
     Dim BarCodeToPrint As String = "" ' Data To Print Barcode
+    Dim CurrentChar As Integer = 0      ' Position in TextToPrint reached by the pages printed so far
+
+    ''' <summary>
+    ''' Writes a photo, passed as Base64 text, to fileName. Returns -1 when it cannot.
+    ''' </summary>
+    Private Function writeFile(ByVal data As String, ByVal fileName As String) As Integer
+        Try
+            System.IO.File.WriteAllBytes(fileName, Convert.FromBase64String(data.Trim()))
+            Return 0
+        Catch ex As Exception
+            Return -1
+        End Try
+    End Function
 End Class
