@@ -553,9 +553,10 @@ Partial Public Class CheckTime
         Dim CharsFittedOnPage As Integer
         Dim byLines As Integer
         ' Measures how many characters from CurrentChar fit in the area. Only that many are drawn
-        ' on this page.
+        ' on this page. The 0 x 0 area means no limit, as GDI+ on Windows takes it; Mono fits
+        ' nothing in it, so the limit is given as the largest size.
         e.Graphics.MeasureString(Mid(TextToPrint, CurrentChar + 1), _
-            printFont, New SizeF(PrintAreaWidth, PageHeightm), printFormat, _
+            printFont, New SizeF(Single.MaxValue, Single.MaxValue), printFormat, _
             CharsFittedOnPage, byLines)
 
         e.Graphics.DrawString(TextToPrint.Substring(CurrentChar, CharsFittedOnPage), _

@@ -109,6 +109,18 @@ Public MustInherit Class Desk
         Return Directory.GetFiles(PrinterJobs, "*.ps").OrderBy(Function(f) CInt(Path.GetFileNameWithoutExtension(f))).ToArray()
     End Function
 
+    ''' <summary>
+    ''' The text of a printed job, as Ghostscript reads it off the pages (where the font draws the
+    ''' vowel ำ as its two parts, they are read back as one).
+    ''' </summary>
+    Protected Shared Function PrintedText(job As String) As String
+        Using gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -sDEVICE=txtwrite -o - """ & job & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim text As String = gs.StandardOutput.ReadToEnd()
+            gs.WaitForExit()
+            Return text.Replace(ChrW(&HE4D) & ChrW(&HE32), ChrW(&HE33))
+        End Using
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each made As String In madeFiles
             File.Delete(made)
