@@ -34,12 +34,13 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
     End Class
 
     Friend Class ReportDocument
-        Private template As String = ""
+        Private template As String
         Public Property DataDefinition As New DataDefinition
 
+        ''' <summary>Loads a template; a report already loaded stays as it is, until Close.</summary>
         Public Sub Load(fileName As String)
+            If template IsNot Nothing Then Return
             template = IO.File.ReadAllText(fileName)
-            DataDefinition = New DataDefinition
             For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(template, "\{(\w+)\}")
                 DataDefinition.FormulaFields.Fields(m.Groups(1).Value) = New FormulaFieldDefinition
             Next
@@ -49,6 +50,8 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
         End Sub
 
         Public Sub Close()
+            template = Nothing
+            DataDefinition = New DataDefinition
         End Sub
 
         Public Sub PrintToPrinter(nCopies As Integer, collated As Boolean, startPageN As Integer, endPageN As Integer)

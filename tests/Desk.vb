@@ -62,7 +62,11 @@ Public MustInherit Class Desk
     ''' <summary>Writes a file into the program's folder; it is removed after the test.</summary>
     Protected Sub WriteProgramFile(name As String, text As String)
         File.WriteAllText(Path.Combine(ProgramFolder, name), text)
-        madeFiles.Add(Path.Combine(ProgramFolder, name))
+        RemoveAfterTest(Path.Combine(ProgramFolder, name))
+    End Sub
+
+    Protected Sub RemoveAfterTest(file As String)
+        madeFiles.Add(file)
     End Sub
 
     ''' <summary>Puts a card in the stand-in reader: tests/data/card.txt, or a file of these lines.</summary>
@@ -103,6 +107,19 @@ Public MustInherit Class Desk
             Return table
         End Using
     End Function
+
+    ''' <summary>Stores a visit in the data folder's NIDData.accdb, with the test photo.</summary>
+    Protected Sub AddVisit(onDate As String, command As String, comment As String, firstName As String)
+        Using connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(DataFolder, "NIDData.accdb"))
+            connection.Open()
+            Using insert As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO personal (OnDate, OnTime, Command, Comment, Prefix, FirstName, LastName, Photograph) VALUES (?, '08:00:00', ?, ?, 'นาย', ?, 'ใจดี', ?)", connection)
+                For Each value As Object In {onDate, command, comment, firstName, File.ReadAllBytes(Path.Combine(ProgramFolder, "testdata", "photo.jpg"))}
+                    insert.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = value})
+                Next
+                insert.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
 
     ''' <summary>The PostScript jobs the stand-in printer received, oldest first.</summary>
     Protected Function PrintedJobs() As String()
