@@ -559,7 +559,7 @@ Partial Public Class CheckTime
                 End If
             End If
 
-        LabelStatus.Text = "โปรดทราบ:เสียบบัตรคนต่อไปแล้วกดปุ่มอ่านบัตรประชาชน"
+            LabelStatus.Text = "โปรดทราบ:เสียบบัตรคนต่อไปแล้วกดปุ่มอ่านบัตรประชาชน"
         End If
         ReadingFg = 0
         NIDnRead = NIDnRead + 1

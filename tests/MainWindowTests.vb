@@ -4,6 +4,15 @@ Public Class MainWindowTests
 
     Private Shared ReadOnly Today As String = Now.ToString("dd/MM/") & (Now.Year + 543)
 
+    ''' <summary>A loaded main window that shows and saves what it reads, and prints nothing.</summary>
+    Private Function LoadSavingWindow() As CheckTime
+        Dim window = LoadMainWindow()
+        window.PhotoDisplay.Checked = True
+        window.CheckSaveData.Checked = True
+        window.PrintQueue.Checked = False
+        Return window
+    End Function
+
     <Fact>
     Public Sub TheApplicationOpensCheckTime()
         Dim application As New NID_Card_Jallemex_Information_Module.My.MyApplication()
@@ -68,10 +77,7 @@ Public Class MainWindowTests
         InsertCard()
         AtTheDesk(
             Sub()
-                Dim window = LoadMainWindow()
-                window.PhotoDisplay.Checked = True
-                window.CheckSaveData.Checked = True
-                window.PrintQueue.Checked = False
+                Dim window = LoadSavingWindow()
                 Raise(window, "readCard_Click_")
                 Assert.Equal("1234567890123", window.SNID.Text)
                 Assert.Equal("123456789XXXX", window.mIND.Text)
@@ -103,9 +109,7 @@ Public Class MainWindowTests
     Public Sub AFailedReadUsesNoQueueNumber()
         AtTheDesk(
             Sub()
-                Dim window = LoadMainWindow()
-                window.CheckSaveData.Checked = True
-                window.PhotoDisplay.Checked = True
+                Dim window = LoadSavingWindow()
                 Raise(window, "readCard_Click_")
                 Assert.Equal("NID Error", window.LabelStatus.Text)
                 Assert.Equal("", window.SNID.Text)
@@ -136,9 +140,7 @@ Public Class MainWindowTests
         InsertCard()
         AtTheDesk(
             Sub()
-                Dim window = LoadMainWindow()
-                window.CheckSaveData.Checked = True
-                window.PrintQueue.Checked = False
+                Dim window = LoadSavingWindow()
                 Raise(window, "CmdIN_Click")
                 Assert.Equal("ENTER", window.EComment.Text)
                 Assert.Equal(window.CmdIN.BackColor, window.lblComment.BackColor)
@@ -233,10 +235,7 @@ Public Class MainWindowTests
         InsertCard()
         AtTheDesk(
             Sub()
-                Dim window = LoadMainWindow()
-                window.PhotoDisplay.Checked = True
-                window.CheckSaveData.Checked = True
-                window.PrintQueue.Checked = False
+                Dim window = LoadSavingWindow()
                 Raise(window, "readCard_Click_")
                 Member(window, "clearscreen")
                 Raise(window, "ReadPict_Click")

@@ -140,6 +140,10 @@ Public Class TableWindowsTests
                 Assert.Equal(3, read("All", "All", "All", 3).Length)
                 Assert.IsType(Of DataGridViewImageColumn)(log.DataGridView1.Columns(8))
                 Assert.True(log.ButtonPrint.Enabled)
+                log.TimerScroll.Value = 7
+                log.GetType().GetMethod("TimerScroll_Scroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(log, {log, New ScrollEventArgs(ScrollEventType.EndScroll, 7)})
+                Assert.True(log.TimerForShow.Enabled)
+                Assert.Equal(7000, log.TimerForShow.Interval)
             End Sub)
     End Sub
 
