@@ -84,6 +84,12 @@ Public MustInherit Class Desk
         window.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(window, {window, EventArgs.Empty})
     End Sub
 
+    ''' <summary>Moves a window's slider, as the operator does.</summary>
+    Protected Shared Sub MoveSlider(window As Form, slider As HScrollBar, value As Integer)
+        slider.Value = value
+        window.GetType().GetMethod(slider.Name & "_Scroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {window, New ScrollEventArgs(ScrollEventType.EndScroll, value)})
+    End Sub
+
     ''' <summary>Reads or calls a private member of a window.</summary>
     Protected Shared Function Member(window As Object, name As String, ParamArray arguments() As Object) As Object
         Dim type As Type = window.GetType()

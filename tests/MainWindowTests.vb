@@ -205,8 +205,7 @@ Public Class MainWindowTests
         AtTheDesk(
             Sub()
                 Dim window = LoadMainWindow()
-                window.TimerScroll.Value = 5
-                window.GetType().GetMethod("TimerScroll_Scroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window, {window, New ScrollEventArgs(ScrollEventType.EndScroll, 5)})
+                MoveSlider(window, window.TimerScroll, 5)
                 Assert.True(window.TimeOfRead.Enabled)
                 Assert.Equal(5000, window.TimeOfRead.Interval)
                 Assert.Equal("Loop5s", window.Label5Loop.Text)

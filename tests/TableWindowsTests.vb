@@ -40,8 +40,7 @@ Public Class TableWindowsTests
                 Assert.Equal(12, table.DataGridView1.Rows.Count)
                 Assert.Equal("Personal Data From " & DataFolder & "\NIDData.accdb   12 Records", table.Label1.Text)
                 AddVisit(Today, "ENTER", "ป่วย", "คน13")
-                table.TimerScroll.Value = 5
-                table.GetType().GetMethod("TimerScroll_Scroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(table, {table, New ScrollEventArgs(ScrollEventType.EndScroll, 5)})
+                MoveSlider(table, table.TimerScroll, 5)
                 Assert.True(table.TimerForShow.Enabled)
                 Assert.Equal(5000, table.TimerForShow.Interval)
                 Raise(table, "TimerForShow_Tick")
@@ -140,8 +139,7 @@ Public Class TableWindowsTests
                 Assert.Equal(3, read("All", "All", "All", 3).Length)
                 Assert.IsType(Of DataGridViewImageColumn)(log.DataGridView1.Columns(8))
                 Assert.True(log.ButtonPrint.Enabled)
-                log.TimerScroll.Value = 7
-                log.GetType().GetMethod("TimerScroll_Scroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(log, {log, New ScrollEventArgs(ScrollEventType.EndScroll, 7)})
+                MoveSlider(log, log.TimerScroll, 7)
                 Assert.True(log.TimerForShow.Enabled)
                 Assert.Equal(7000, log.TimerForShow.Interval)
             End Sub)
