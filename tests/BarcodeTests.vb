@@ -76,7 +76,7 @@ Public Class BarcodeTests
                 Raise(window, "BarCodeBtn_Click")
                 window.BarCodeBox.Text = "12345"
                 Dim enter = Assert.Throws(Of Reflection.TargetInvocationException)(
-                    Sub() window.GetType().GetMethod("BarCodeBox_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window, {window, New KeyEventArgs(Keys.Enter)}))
+                    Sub() Member(window, "BarCodeBox_KeyDown", window, New KeyEventArgs(Keys.Enter)))
                 Assert.IsType(Of FileNotFoundException)(enter.InnerException)
                 Assert.Contains("SchoolLicense.txt", enter.InnerException.Message)
                 Assert.False(window.BarCodeSave.Enabled)

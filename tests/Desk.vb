@@ -81,13 +81,13 @@ Public MustInherit Class Desk
 
     ''' <summary>Calls a handler of a window, as a click or a tick calls it.</summary>
     Protected Shared Sub Raise(window As Form, handler As String)
-        window.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(window, {window, EventArgs.Empty})
+        Member(window, handler, window, EventArgs.Empty)
     End Sub
 
     ''' <summary>Moves a window's slider, as the operator does.</summary>
     Protected Shared Sub MoveSlider(window As Form, slider As HScrollBar, value As Integer)
         slider.Value = value
-        window.GetType().GetMethod(slider.Name & "_Scroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {window, New ScrollEventArgs(ScrollEventType.EndScroll, value)})
+        Member(window, slider.Name & "_Scroll", window, New ScrollEventArgs(ScrollEventType.EndScroll, value))
     End Sub
 
     ''' <summary>Reads or calls a private member of a window.</summary>

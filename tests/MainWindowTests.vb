@@ -272,7 +272,7 @@ Public Class MainWindowTests
         Dim window As New CheckTime()
         window.GetType().GetField("ReadingFg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(window, 1)
         Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
-        window.GetType().GetMethod("Form1_FormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window, {window, closing})
+        Member(window, "Form1_FormClosing", window, closing)
         Assert.True(closing.Cancel)
     End Sub
 

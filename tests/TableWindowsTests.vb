@@ -29,7 +29,6 @@ Public Class TableWindowsTests
         Return exported
     End Function
 
-
     <Fact>
     Public Sub TheTableButtonShowsEveryRecordAndTheSliderRefreshes()
         AddTwelveVisits()
