@@ -36,10 +36,10 @@ Public Class Form2
         Dim dtab As DataTable
         dtab = dataSet.Tables("personal")
         Label1.Text = "Personal Data From " & filedata & "   " & dtab.Rows.Count.ToString & " Records"
+        DataGridView1.RowTemplate.Height = 25
         DataGridView1.DataSource = dtab
         DataGridView1.RowHeadersDefaultCellStyle.Font = New Font("Tahoma", 12, FontStyle.Bold)
         DataGridView1.DefaultCellStyle.Font = New Font("Tahoma", 12, FontStyle.Regular)
-        DataGridView1.RowTemplate.Height = 25
 
     End Sub
 

@@ -65,7 +65,7 @@ Public Class NurseForm3
             ' Mono's grid makes no column for the Byte() photo field: an image column bound to it
             ' stands at index 8, where the code below expects it (the columns are cleared first,
             ' as a new binding would leave it in front of the new columns).
-            If DataGridView1.Columns.Count = 8 Then DataGridView1.Columns.Add(New DataGridViewImageColumn With {.DataPropertyName = "ภาพ"})
+            If DataGridView1.Columns.Count = 8 Then DataGridView1.Columns.Add(New DataGridViewImageColumn With {.DataPropertyName = "ภาพ", .Name = "ภาพ", .HeaderText = "ภาพ"})
             DataGridView1.MultiSelect = True
             DataGridView1.DefaultCellStyle.Font = New Font("Tahoma", 16)
             DataGridView1.DefaultCellStyle.SelectionBackColor = Color.Orange
@@ -438,7 +438,7 @@ Public Class NurseForm3
             ' Mono's grid makes no column for the Byte() photo field: an image column bound to it
             ' stands at index 8, where the code below expects it (the columns are cleared first,
             ' as a new binding would leave it in front of the new columns).
-            If DataGridView1.Columns.Count = 8 Then DataGridView1.Columns.Add(New DataGridViewImageColumn With {.DataPropertyName = "ภาพ"})
+            If DataGridView1.Columns.Count = 8 Then DataGridView1.Columns.Add(New DataGridViewImageColumn With {.DataPropertyName = "ภาพ", .Name = "ภาพ", .HeaderText = "ภาพ"})
             DataGridView1.MultiSelect = True
             DataGridView1.DefaultCellStyle.Font = New Font("Tahoma", 16)
             DataGridView1.DefaultCellStyle.SelectionBackColor = Color.Orange

@@ -37,6 +37,7 @@ Public Class TableWindowsTests
                 Raise(New CheckTime(), "CmdTable_Click")
                 Dim table = Application.OpenForms.OfType(Of Form2).Single()
                 Assert.Equal(12, table.DataGridView1.Rows.Count)
+                Assert.Equal(25, table.DataGridView1.Rows(0).Height)
                 Assert.Equal("Personal Data From " & DataFolder & "\NIDData.accdb   12 Records", table.Label1.Text)
                 AddVisit(Today, "ENTER", "ป่วย", "คน13")
                 MoveSlider(table, table.TimerScroll, 5)
@@ -162,6 +163,7 @@ Public Class TableWindowsTests
         Dim exported As New DataSet()
         exported.ReadXml(ExportedFile(".XML"))
         Assert.Equal(10, exported.Tables(0).Rows.Count)
+        Assert.True(exported.Tables(0).Columns.Contains("ภาพ"))
     End Sub
 
     <Fact>
