@@ -20,6 +20,17 @@ Public Class NurseForm3
     Dim SqlCmd As String = ""
     Dim ConStr As String = ""
 
+    ''' <summary>
+    ''' Binds the grid to the rows read. Mono's grid makes no column for the Byte() photo field:
+    ''' an image column bound to it, named after it, stands at index 8, where the callers expect it
+    ''' (the columns are cleared first, as a new binding would leave it in front of the new ones).
+    ''' </summary>
+    Private Sub BindGrid(ByVal DataT As DataTable)
+        DataGridView1.Columns.Clear()
+        DataGridView1.DataSource = DataT
+        If DataGridView1.Columns.Count = 8 Then DataGridView1.Columns.Add(New DataGridViewImageColumn With {.DataPropertyName = "ภาพ", .Name = "ภาพ", .HeaderText = "ภาพ"})
+    End Sub
+
     Private Sub Form2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim QrySQL As String = ""
         Dim QryConStr As String = ""
@@ -60,12 +71,7 @@ Public Class NurseForm3
         Dim tot As Integer = DataT.Rows.Count
 
         If tot > 0 Then
-            DataGridView1.Columns.Clear()
-            DataGridView1.DataSource = DataT
-            ' Mono's grid makes no column for the Byte() photo field: an image column bound to it
-            ' stands at index 8, where the code below expects it (the columns are cleared first,
-            ' as a new binding would leave it in front of the new columns).
-            If DataGridView1.Columns.Count = 8 Then DataGridView1.Columns.Add(New DataGridViewImageColumn With {.DataPropertyName = "ภาพ", .Name = "ภาพ", .HeaderText = "ภาพ"})
+            BindGrid(DataT)
             DataGridView1.MultiSelect = True
             DataGridView1.DefaultCellStyle.Font = New Font("Tahoma", 16)
             DataGridView1.DefaultCellStyle.SelectionBackColor = Color.Orange
@@ -433,12 +439,7 @@ Public Class NurseForm3
         ' Rows(0) and the fixed column indices only exist when at least one row came back, so
         ' styling is skipped for an empty result.
         If tot > 0 Then
-            DataGridView1.Columns.Clear()
-            DataGridView1.DataSource = DataT
-            ' Mono's grid makes no column for the Byte() photo field: an image column bound to it
-            ' stands at index 8, where the code below expects it (the columns are cleared first,
-            ' as a new binding would leave it in front of the new columns).
-            If DataGridView1.Columns.Count = 8 Then DataGridView1.Columns.Add(New DataGridViewImageColumn With {.DataPropertyName = "ภาพ", .Name = "ภาพ", .HeaderText = "ภาพ"})
+            BindGrid(DataT)
             DataGridView1.MultiSelect = True
             DataGridView1.DefaultCellStyle.Font = New Font("Tahoma", 16)
             DataGridView1.DefaultCellStyle.SelectionBackColor = Color.Orange
