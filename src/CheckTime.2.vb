@@ -59,45 +59,45 @@ Partial Public Class CheckTime
             mCon = New FileStream(filename7, FileMode.Open)
             mRead = New StreamReader(mCon)
             ScreenMessage = mRead.ReadLine()
-            LabelTitle.Text = ScreenMessage.Trim()
+            LabelTitle.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd1.Text = ScreenMessage.Trim()
-            TComment.Text = ScreenMessage.Trim()
+            Cmd1.Text = Trim(ScreenMessage)
+            TComment.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl1.Text = ScreenMessage.Trim()
-            EComment.Text = ScreenMessage.Trim()
+            lbl1.Text = Trim(ScreenMessage)
+            EComment.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd2.Text = ScreenMessage.Trim()
+            Cmd2.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl2.Text = ScreenMessage.Trim()
+            lbl2.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd3.Text = ScreenMessage.Trim()
+            Cmd3.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl3.Text = ScreenMessage.Trim()
+            lbl3.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd4.Text = ScreenMessage.Trim()
+            Cmd4.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl4.Text = ScreenMessage.Trim()
+            lbl4.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd5.Text = ScreenMessage.Trim()
+            Cmd5.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl5.Text = ScreenMessage.Trim()
+            lbl5.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd6.Text = ScreenMessage.Trim()
+            Cmd6.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl6.Text = ScreenMessage.Trim()
+            lbl6.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd7.Text = ScreenMessage.Trim()
+            Cmd7.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl7.Text = ScreenMessage.Trim()
+            lbl7.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd8.Text = ScreenMessage.Trim()
+            Cmd8.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl8.Text = ScreenMessage.Trim()
+            lbl8.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            Cmd9.Text = ScreenMessage.Trim()
+            Cmd9.Text = Trim(ScreenMessage)
             ScreenMessage = mRead.ReadLine()
-            lbl9.Text = ScreenMessage.Trim()
+            lbl9.Text = Trim(ScreenMessage)
             mRead.Dispose()
         End If
 
@@ -498,6 +498,7 @@ Partial Public Class CheckTime
                 ' number is used up.
                 If (PhotoData = "") Then
                     LabelStatus.Text = "NID Error"
+                    Me.RetValue = deselectReaderRD(CardObj)
                     FileName = Application.StartupPath & "\PCBEEP.WAV"
                     My.Computer.Audio.Play(FileName, AudioPlayMode.Background)
                     ReadingFg = 0
@@ -519,6 +520,7 @@ Partial Public Class CheckTime
                 End If
 
             End If
+            Me.RetValue = deselectReaderRD(CardObj)
             LabelStatus.Text = "NID Ready"
 
             ' The number is advanced before savedata(0), only for reads that reached this point.
@@ -651,13 +653,13 @@ Partial Public Class CheckTime
             If (c.Substring(0, 3) = "เขต" Or c.Substring(0, 3) = "ซอย" Or c.Substring(0, 3) = "ถนน") Then
 
                 sName = Mid(c, 4).Trim
-            ElseIf (c.Substring(0, 4) = "ตำบล" Or c.Substring(0, 4) = "แขวง" Or c.Substring(0, 4) = "ตรอก") Then
+            ElseIf (Mid(c, 1, 4) = "ตำบล" Or Mid(c, 1, 4) = "แขวง" Or Mid(c, 1, 4) = "ตรอก") Then
                 sName = Mid(c, 5).Trim
-            ElseIf (c.Substring(0, 5) = "อำเภอ") Then
+            ElseIf (Mid(c, 1, 5) = "อำเภอ") Then
                 sName = Mid(c, 6).Trim
-            ElseIf (c.Substring(0, 6) = "หมู่ที่") Then
+            ElseIf (Mid(c, 1, 6) = "หมู่ที่") Then
                 sName = Mid(c, 7).Trim
-            ElseIf (c.Substring(0, 7) = "จังหวัด" Or c.Substring(0, 7) = "หมู่ที่") Then
+            ElseIf (Mid(c, 1, 7) = "จังหวัด" Or Mid(c, 1, 7) = "หมู่ที่") Then
                 ' "จังหวัด" is 7 characters, e.g. "จังหวัดเชียงใหม่" becomes "เชียงใหม่".
                 sName = Mid(c, 8).Trim
             Else

@@ -133,6 +133,7 @@ Partial Public Class CheckTime
             ' Any failure, whether the connection, a missing image or the insert, only shows a
             ' message. The visit is not saved and the caller is not told.
             MsgBox(ex.Message)
+            mycon.Close()
         End Try
     End Sub
 
@@ -185,10 +186,11 @@ Partial Public Class CheckTime
     End Sub
 
     Private Sub SPhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SPhoto1.Click
-        ' Same pause around a manual read started by clicking the photo.
+        ' Same pause around a manual read started by clicking the photo; auto-read resumes only
+        ' while the slider sets an interval.
         TimeOfRead.Enabled = False
         readCard_Click.PerformClick()
-        TimeOfRead.Enabled = True
+        TimeOfRead.Enabled = (TimerScroll.Value > 0)
     End Sub
 
 #End Region
@@ -208,7 +210,7 @@ Partial Public Class CheckTime
             xDataPah = My.Computer.FileSystem.ReadAllText(xPathFile).Trim
         End If
         filedata = xDataPah + "\" + "NIDData.accdb"
-        ' Takes the newest row by pcounter. On an empty table, Rows(0) throws.
+        ' Takes the newest row by pcounter. An empty table shows nothing.
         Dim Sqlstring As String = "SELECT top 1 * FROM personal ORDER BY pcounter DESC"
         Dim ConnectionString As String
         ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & filedata & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
@@ -226,7 +228,7 @@ Partial Public Class CheckTime
         Dim ms As MemoryStream = New MemoryStream()
         Dim HoldPict() As Byte
         ' The PIN field is only updated when the newest row has a photo.
-        If Not IsDBNull(dt.Rows(0).Item("Photograph")) Then
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0).Item("Photograph")) Then
             mIND.Text = dt.Rows(0).Item("PIN")
             HoldPict = DirectCast(dt.Rows(0).Item("Photograph"), Byte())
             For Each singleByte As Byte In HoldPict
@@ -560,8 +562,9 @@ Partial Public Class CheckTime
             CharsFittedOnPage, byLines)
 
         e.Graphics.DrawString(TextToPrint.Substring(CurrentChar, CharsFittedOnPage), _
-            New Font("TH SarabunPSK", 20, FontStyle.Bold), _
+            printFont, _
             System.Drawing.Brushes.Black, PrintAreaf, printFormat)
+        printFont.Dispose()
 
         CurrentChar += CharsFittedOnPage
 
@@ -684,6 +687,7 @@ Partial Public Class CheckTime
 
         ' One copy, collated; start and end page 0 print all pages.
         reportDocument1.PrintToPrinter(1, True, 0, 0)
+        reportDocument1.Close()
 
 
     End Sub

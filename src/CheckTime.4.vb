@@ -486,8 +486,8 @@ Partial Public Class CheckTime
 
     Private Sub BarCodeBox_LostFocus(sender As Object, e As System.EventArgs) Handles BarCodeBox.LostFocus
         ' With CheckLock, leaving the box clears it and takes focus back, so scanner input cannot
-        ' go to another control.
-        If CheckLock.Checked = True Then
+        ' go to another control, except to the save button that a found student enables.
+        If CheckLock.Checked = True And BarCodeSave.Enabled = False Then
             BarCodeBox.Text = ""
             BarCodeBox.Enabled = True
             BarCodeBox.BackColor = Color.SpringGreen
@@ -497,7 +497,8 @@ Partial Public Class CheckTime
             LabelStatus.Text = "คำเตือน:ยิงบัตรบาร์โคดหรือพิมพ์รหัสแล้วกด Enter"
             BarCodeBox.Focus()
         Else
-            ' Without CheckLock, the box is disabled until BarCodeBtn is pressed again.
+            ' Without CheckLock, or with the save button enabled, the box is disabled until BarCodeBtn
+            ' is pressed again.
             BarCodeBox.Enabled = False
             BarCodeBox.BackColor = Color.HotPink
         End If

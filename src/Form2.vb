@@ -28,11 +28,13 @@ Public Class Form2
         Dim dataSet As New DataSet
         Dim dadap As System.Data.OleDb.OleDbDataAdapter
         Dim connect As New System.Data.OleDb.OleDbConnection(constr)
-        connect.Open()
-        Dim oleDbCommand1 As New System.Data.OleDb.OleDbCommand(sqlstr, connect)
-        dadap = New System.Data.OleDb.OleDbDataAdapter(oleDbCommand1)
-        dadap.Fill(dataSet, "personal")
-        connect.Close()
+        Using connect
+            connect.Open()
+            Dim oleDbCommand1 As New System.Data.OleDb.OleDbCommand(sqlstr, connect)
+            dadap = New System.Data.OleDb.OleDbDataAdapter(oleDbCommand1)
+            dadap.Fill(dataSet, "personal")
+            connect.Close()
+        End Using
         Dim dtab As DataTable
         dtab = dataSet.Tables("personal")
         Label1.Text = "Personal Data From " & filedata & "   " & dtab.Rows.Count.ToString & " Records"
@@ -64,10 +66,15 @@ Public Class Form2
         ' and nothing is deleted.
         oleCmd.CommandText = "DELETE FROM personal where pcounter >= ? and pcounter <= ?"
         ' OleDb binds "?" placeholders by position, not by name, so these two AddWithValue calls
-        ' must stay in this order. CDbl throws on empty or non-numeric text, before the connection
-        ' opens.
-        oleCmd.Parameters.AddWithValue("@fromCounter", CDbl(TextBox1.Text.Trim))
-        oleCmd.Parameters.AddWithValue("@toCounter", CDbl(TextBox2.Text.Trim))
+        ' must stay in this order. Empty or non-numeric text shows CDbl's message, and nothing is
+        ' deleted.
+        Try
+            oleCmd.Parameters.AddWithValue("@fromCounter", CDbl(TextBox1.Text.Trim))
+            oleCmd.Parameters.AddWithValue("@toCounter", CDbl(TextBox2.Text.Trim))
+        Catch ex As InvalidCastException
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         Using oleConn
             oleConn.Open()
             oleCmd.ExecuteNonQuery()
@@ -94,12 +101,14 @@ Public Class Form2
         constr = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & filedata & ";Jet OLEDB:Database Password=DB_PASSWORD;Persist Security Info=False"
         Dim dataSet As New DataSet
         Dim connect As New System.Data.OleDb.OleDbConnection(constr)
-        connect.Open()
-        Dim oleDbCommand1 As New System.Data.OleDb.OleDbCommand(sqlstr, connect)
-        Dim dadap As System.Data.OleDb.OleDbDataAdapter
-        dadap = New System.Data.OleDb.OleDbDataAdapter(oleDbCommand1)
-        dadap.Fill(dataSet, "personal")
-        connect.Close()
+        Using connect
+            connect.Open()
+            Dim oleDbCommand1 As New System.Data.OleDb.OleDbCommand(sqlstr, connect)
+            Dim dadap As System.Data.OleDb.OleDbDataAdapter
+            dadap = New System.Data.OleDb.OleDbDataAdapter(oleDbCommand1)
+            dadap.Fill(dataSet, "personal")
+            connect.Close()
+        End Using
         Dim dtab As DataTable
         dtab = dataSet.Tables("personal")
         Label1.Text = "Personal Data From " & filedata & "   " & dtab.Rows.Count.ToString & " Records"

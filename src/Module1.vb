@@ -52,6 +52,7 @@ Module module1
         Dim res As Integer, rd As String, sizeData As Integer
 
         rd = Space(1024)
+        sizeData = Len(rd)
 
         res = getNIDDataRD(mCard, rd, sizeData)
         If (res <> 0) Then

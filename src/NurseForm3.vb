@@ -314,8 +314,8 @@ Public Class NurseForm3
         End If
 
         ' "All" still adds a clause so the WHERE always exists and the following "and" clauses
-        ' stay valid. It also leaves out rows whose field is empty, and rows where it is NULL,
-        ' since NULL <> '' is not true.
+        ' stay valid. For the date and the case it also leaves out rows whose field is empty, and
+        ' rows where it is NULL, since NULL <> '' is not true; for the details it leaves out none.
         If StrOND = "All" Then
             EQLCmd = EQLCmd + " where (OnDate <> '') "
         Else
@@ -330,7 +330,7 @@ Public Class NurseForm3
             QryParams.Add(StrCMD)
         End If
         If StrCMT = "All" Then
-            EQLCmd = EQLCmd + " and (Comment <> '') "
+            EQLCmd = EQLCmd + " and (1 = 1) "
         Else
             EQLCmd = EQLCmd + " and (Comment = ?) "
             QryParams.Add(StrCMT)
@@ -401,7 +401,7 @@ Public Class NurseForm3
             QryParams.Add(StrCMD)
         End If
         If StrCMT = "All" Then
-            EQLCmd = EQLCmd + " and (Comment <> '') "
+            EQLCmd = EQLCmd + " and (1 = 1) "
         Else
             EQLCmd = EQLCmd + " and (Comment = ?) "
             QryParams.Add(StrCMT)
@@ -617,7 +617,7 @@ Public Class NurseForm3
             QryParams.Add(StrCMD)
         End If
         If StrCMT = "All" Then
-            EQLCmd = EQLCmd + " and (Comment <> '') "
+            EQLCmd = EQLCmd + " and (1 = 1) "
         Else
             EQLCmd = EQLCmd + " and (Comment = ?) "
             QryParams.Add(StrCMT)
@@ -664,6 +664,8 @@ Public Class NurseForm3
             StartPoint = (LHP - 1) * 10 + 1
             EndPoint = StartPoint + 10 - 1
             If EndPoint > Rn Then EndPoint = Rn
+            rptDoc.Load(FileNameR)
+            rptDoc.Refresh()
 
             ' The For bounds are evaluated once on entry, so reassigning StartPoint inside the
             ' loop does not change which rows are visited.
@@ -676,8 +678,6 @@ Public Class NurseForm3
                 MOD1 = (RowIdx + 1) Mod 10
 
                 Dim DataR As DataRow = DataT.Rows(RowIdx)
-                rptDoc.Load(FileNameR)
-                rptDoc.Refresh()
 
                 ' Formula text is wrapped in single quotes so the report treats each value as a
                 ' string literal.
@@ -810,42 +810,45 @@ Public Class NurseForm3
 
         xclWkb = xcelApp.Workbooks.Add
         xclWks = xclWkb.ActiveSheet
-        dt = dtTemp
-        c = 0 : r = 0
+        Try
+            dt = dtTemp
+            c = 0 : r = 0
 
-        ' add columns name
-        If (CheckBox1.Checked) Then
-            For Each col In dt.Columns
-                c = c + 1
-                xclWks.Cells(1, c) = col.ColumnName
+            ' add columns name
+            If (CheckBox1.Checked) Then
+                For Each col In dt.Columns
+                    c = c + 1
+                    xclWks.Cells(1, c) = col.ColumnName
+                Next
+            End If
+
+            ' add row detail data
+            For Each row In dt.Rows
+                r = r + 1
+                c = 0
+                For Each col In dt.Columns
+                    c = c + 1
+                    ' Excel cells are 1-based and data always starts at row 2, so row 1 stays empty
+                    ' when headers are switched off.
+                    xclWks.Cells(r + 1, c) = row(col.ColumnName)
+                Next
             Next
-        End If
 
-        ' add row detail data
-        For Each row In dt.Rows
-            r = r + 1
-            c = 0
-            For Each col In dt.Columns
-                c = c + 1
-                ' Excel cells are 1-based and data always starts at row 2, so row 1 stays empty
-                ' when headers are switched off.
-                xclWks.Cells(r + 1, c) = row(col.ColumnName)
-            Next
-        Next
+            xclWks.Columns.AutoFit()
+            xclWkb.SaveAs(FilePathToExport)
+        Finally
+            ' COM objects are released worksheet first, then workbook, then the application, followed
+            ' by a collection, so no reference keeps Excel running after Quit.
+            ReleaseObject(xclWks)
 
-        xclWks.Columns.AutoFit()
-        xclWkb.SaveAs(FilePathToExport)
-        ' COM objects are released worksheet first, then workbook, then the application, followed
-        ' by a collection, so no reference keeps Excel running after Quit.
-        ReleaseObject(xclWks)
+            xclWkb.Close(False)
+            ReleaseObject(xclWkb)
 
-        xclWkb.Close(False)
-        ReleaseObject(xclWkb)
+            xcelApp.Quit()
+            ReleaseObject(xcelApp)
 
-        xcelApp.Quit()
-        ReleaseObject(xcelApp)
-
-        GC.Collect()
+            GC.Collect()
+        End Try
 
         MessageBox.Show("File Export Successfully!" + vbNewLine + filepath)
     End Sub

@@ -37,10 +37,10 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
         Private template As String
         Public Property DataDefinition As New DataDefinition
 
-        ''' <summary>Loads a template; a report already loaded stays as it is, until Close.</summary>
+        ''' <summary>Loads a template, with every formula field empty.</summary>
         Public Sub Load(fileName As String)
-            If template IsNot Nothing Then Return
             template = IO.File.ReadAllText(fileName)
+            DataDefinition = New DataDefinition
             For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(template, "\{(\w+)\}")
                 DataDefinition.FormulaFields.Fields(m.Groups(1).Value) = New FormulaFieldDefinition
             Next

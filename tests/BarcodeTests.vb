@@ -65,6 +65,11 @@ Public Class BarcodeTests
                 Raise(window, "BarCodeBox_LostFocus")
                 Assert.False(window.BarCodeBox.Enabled)
                 Assert.Equal(Color.HotPink, window.BarCodeBox.BackColor)
+                ' A found student: the save button, enabled, takes the focus.
+                window.CheckLock.Checked = True
+                window.BarCodeSave.Enabled = True
+                Raise(window, "BarCodeBox_LostFocus")
+                Assert.True(window.BarCodeSave.Enabled)
             End Sub)
     End Sub
 

@@ -38,6 +38,10 @@ Public Class MainWindowTests
                 Assert.Equal("RDNID Stand-in Reader", window.mCbxReaderList.Text)
                 Assert.Equal({True, False, True, True, False, False, True},
                              {window.PhotoDisplay.Checked, window.ShowXXXX.Checked, window.CheckSaveData.Checked, window.PrintQueue.Checked, window.PrintCopy.Checked, window.PrintGraphic.Checked, window.PrintText.Checked})
+
+                WriteProgramFile("ScreenMessage.txt", "title" & vbCrLf & "caption")
+                window = LoadMainWindow()
+                Assert.Equal({"title", "caption", ""}, {window.LabelTitle.Text, window.Cmd1.Text, window.lbl1.Text})
             End Sub)
     End Sub
 
@@ -131,8 +135,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub CutpreDropsEachAddressPrefix()
         Dim window As New CheckTime()
-        Assert.Equal({"บางรัก", "5", "พระราม 4", "สีลม", "บางรัก", "วัด", "เมือง", "7", "เชียงใหม่", "หมู่บ้านสุขใจ", "", "ab"},
-                     {"เขตบางรัก", "ซอย 5", "ถนนพระราม 4", "ตำบลสีลม", "แขวงบางรัก", "ตรอกวัด", "อำเภอเมือง", "หมู่ที่ 7", "จังหวัดเชียงใหม่", "หมู่บ้านสุขใจ", "", "ab"}.Select(Function(part) window.cutpre(part)))
+        Assert.Equal({"บางรัก", "5", "พระราม 4", "สีลม", "บางรัก", "วัด", "เมือง", "7", "เชียงใหม่", "หมู่บ้านสุขใจ", "", "ab", "abc"},
+                     {"เขตบางรัก", "ซอย 5", "ถนนพระราม 4", "ตำบลสีลม", "แขวงบางรัก", "ตรอกวัด", "อำเภอเมือง", "หมู่ที่ 7", "จังหวัดเชียงใหม่", "หมู่บ้านสุขใจ", "", "ab", "abc"}.Select(Function(part) window.cutpre(part)))
     End Sub
 
     <Fact>
@@ -212,6 +216,8 @@ Public Class MainWindowTests
                 Raise(window, "StopAuto_Click")
                 Assert.False(window.TimeOfRead.Enabled)
                 Assert.Equal(0, window.TimerScroll.Value)
+                Raise(window, "SPhoto_Click")
+                Assert.False(window.TimeOfRead.Enabled)
             End Sub)
     End Sub
 

@@ -120,6 +120,7 @@ Public Class TableWindowsTests
     <Fact>
     Public Sub ReadShowsTheMatchingRowsNumberedFromOne()
         AddTwelveVisits()
+        AddVisit(Today, "ENTER", "", "คน13")
         AtTheDesk(
             Sub()
                 Dim log As New NurseForm3()
@@ -135,7 +136,7 @@ Public Class TableWindowsTests
                 Assert.Equal({"1คน8", "2คน7", "3คน6", "4คน5"}, read(TwoWeeksAgo, "All", "All", 10))
                 Assert.Equal({"1คน8", "2คน6"}, read(TwoWeeksAgo, "EXIT", "All", 10))
                 Assert.Equal({"1คน6"}, read(TwoWeeksAgo, "EXIT", "ปวดหัว", 10))
-                Assert.Equal(12, read("All", "All", "All", 0).Length)
+                Assert.Equal(13, read("All", "All", "All", 0).Length)
                 Assert.Equal(3, read("All", "All", "All", 3).Length)
                 Assert.IsType(Of DataGridViewImageColumn)(log.DataGridView1.Columns(8))
                 Assert.True(log.ButtonPrint.Enabled)
