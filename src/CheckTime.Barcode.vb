@@ -16,7 +16,7 @@ Partial Public Class CheckTime
     Private Sub lblBanner_Click(sender As System.Object, e As System.EventArgs) Handles lblBanner.Click
         ' Only starts a card read while the button shows this caption.
         If lblButton.Text = "เสียบบัตร" Then
-            readCard_Click_(sender, e)
+            readCard_Click_Click(sender, e)
         End If
 
     End Sub
@@ -39,7 +39,7 @@ Partial Public Class CheckTime
     End Sub
     Private Sub lblButton_Click(sender As System.Object, e As System.EventArgs) Handles lblButton.Click
         If lblButton.Text = "เสียบบัตร" Then
-            readCard_Click_(sender, e)
+            readCard_Click_Click(sender, e)
         End If
     End Sub
 
@@ -452,9 +452,9 @@ Partial Public Class CheckTime
                         printslip2()
                     End If
                 Else
-                    printgraaphics(1)
+                    printgraphics(1)
                     If PrintCopy.Checked Then
-                        printgraaphics(2)
+                        printgraphics(2)
                     End If
                 End If
             End If

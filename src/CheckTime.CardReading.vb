@@ -9,7 +9,7 @@ Partial Public Class CheckTime
     ''' Runs once at startup. Paths, labels, the daily counter and the option flags are set here,
     ''' before the operator can press the read button at the end.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CheckTime_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Free As Integer = FreeFile()
         Dim filename7 As String
         Dim datapath2 As String
@@ -293,7 +293,7 @@ Partial Public Class CheckTime
 #End Region
 
 #Region "ปิดโปรแกรม"
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub CheckTime_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' 25560828 แก้ไขเวลาปิดเครื่อง อ่านบัตรไอดี ซ้ำ
         If (ReadingFg = 1) Then
             e.Cancel = True
@@ -305,7 +305,7 @@ Partial Public Class CheckTime
 #End Region
 
 #Region "เตรียมเครื่องอ่าน"
-    Public Sub getReadCard_Click(ByVal sander As System.Object, ByVal e As System.EventArgs) Handles getReadCard.Click
+    Public Sub getReadCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles getReadCard.Click
         Dim Msg As String
         Dim psst As String
         Dim filephoto1 As String
@@ -388,7 +388,7 @@ Partial Public Class CheckTime
 #End Region
 
 #Region "เริ่มอ่านบัตรปชช"
-    Private Sub readCard_Click_(sender As Object, e As EventArgs) Handles readCard_Click.Click
+    Private Sub readCard_Click_Click(sender As Object, e As EventArgs) Handles readCard_Click.Click
         Dim filephoto1 As String
 
         filephoto1 = Application.StartupPath & "/Card21.Jpg"
@@ -554,9 +554,9 @@ Partial Public Class CheckTime
                         printslip2()
                     End If
                 Else
-                    printgraaphics(1)
+                    printgraphics(1)
                     If (PrintCopy.Checked = True) Then
-                        printgraaphics(2)
+                        printgraphics(2)
                     End If
                 End If
             End If

@@ -196,7 +196,7 @@ Partial Public Class CheckTime
 #End Region
 
 #Region "Show Table"
-    Private Sub CmdTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdTable1.Click
+    Private Sub CmdTable1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdTable1.Click
         Form2.Show()
     End Sub
 #End Region
@@ -246,7 +246,7 @@ Partial Public Class CheckTime
         ' Command. The colours are copied only after the read returns.
         TComment.Text = CmdIN.Text
         EComment.Text = "ENTER"
-        readCard_Click_(sender, e)
+        readCard_Click_Click(sender, e)
         lblButton.BackColor = CmdIN.BackColor
         EComment.BackColor = lblButton.BackColor
         lblComment.BackColor = lblButton.BackColor
@@ -255,13 +255,13 @@ Partial Public Class CheckTime
     Private Sub CmdLate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdLate.Click
         TComment.Text = CmdLate.Text
         EComment.Text = "LATE"
-        readCard_Click_(sender, e)
+        readCard_Click_Click(sender, e)
     End Sub
 
     Private Sub CmdOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdOut.Click
         TComment.Text = CmdOut.Text
         EComment.Text = "EXIT"
-        readCard_Click_(sender, e)
+        readCard_Click_Click(sender, e)
         lblButton.BackColor = CmdOut.BackColor
         EComment.BackColor = lblButton.BackColor
         lblComment.BackColor = lblButton.BackColor
@@ -325,7 +325,7 @@ Partial Public Class CheckTime
 
 #End Region
 #Region "Nurse Background"
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdTable2.Click
+    Private Sub CmdTable2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdTable2.Click
         NurseForm3.Show()
     End Sub
 #End Region
@@ -337,7 +337,7 @@ Partial Public Class CheckTime
     End Sub
 #End Region
 #Region "Get counter"
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Queue.Click
+    Private Sub Queue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Queue.Click
 
         ' Cycles Q, A through F, then back to Q. Any other text is left as it is.
         Select Case Queue.Text
@@ -612,7 +612,7 @@ Partial Public Class CheckTime
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
 
     End Sub
@@ -630,7 +630,7 @@ Partial Public Class CheckTime
 #End Region
 #Region "Print Report Case 1 - 4"
 
-    Private Sub printgraaphics(ByVal n As Integer)
+    Private Sub printgraphics(ByVal n As Integer)
         Dim xLogo, xTarget As String
         Dim xFile As String
         Dim reportDocument1 As New ReportDocument

@@ -162,9 +162,9 @@ Public Class Form2
     End Sub
 
     Private Sub BtnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExport.Click
-        DATAGRIDVIEW_TO_EXCEL(DataGridView1)
+        DATAGRIDVIEW_TO_XML(DataGridView1)
     End Sub
-    Private Sub DATAGRIDVIEW_TO_EXCEL(ByVal DGV As DataGridView)
+    Private Sub DATAGRIDVIEW_TO_XML(ByVal DGV As DataGridView)
         Try
 
             Dim DT As DataTable = New DataTable

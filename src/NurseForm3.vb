@@ -31,7 +31,7 @@ Public Class NurseForm3
         If DataGridView1.Columns.Count = 8 Then DataGridView1.Columns.Add(New DataGridViewImageColumn With {.DataPropertyName = "ภาพ", .Name = "ภาพ", .HeaderText = "ภาพ"})
     End Sub
 
-    Private Sub Form2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub NurseForm3_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim QrySQL As String = ""
         Dim QryConStr As String = ""
 
@@ -231,10 +231,9 @@ Public Class NurseForm3
         LabelStatus.Text = "เวลาวนรอบ " + (TimerForShow.Interval / 1000).ToString + " วิ"
     End Sub
     ''' <summary>
-    ''' Despite the name, this writes the grid's current contents as XML, using the grid column
-    ''' names as element names.
+    ''' Writes the grid's current contents as XML, using the grid column names as element names.
     ''' </summary>
-    Private Sub DATAGRIDVIEW_TO_EXCEL(ByVal DGV As DataGridView)
+    Private Sub DATAGRIDVIEW_TO_XML(ByVal DGV As DataGridView)
         Try
 
             Dim j As Integer
@@ -292,7 +291,7 @@ Public Class NurseForm3
     End Function
 
     Private Sub BtnExport_Click(sender As System.Object, e As System.EventArgs) Handles BtnExport.Click
-        DATAGRIDVIEW_TO_EXCEL(Me.DataGridView1)
+        DATAGRIDVIEW_TO_XML(Me.DataGridView1)
         Dim FileToSave As String
         FileToSave = Application.StartupPath() + "\" + Me.z2s(DateTime.Now.Day) + z2s(DateTime.Now.Month) + z2s(DateTime.Now.Year) + "-" + z2s(DateTime.Now.Hour) + z2s(DateTime.Now.Minute) + z2s(DateTime.Now.Second) + ".XLS"
         Dim StrOND As String = CbOndate.Text.ToString
@@ -359,7 +358,7 @@ Public Class NurseForm3
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonRead.Click
+    Private Sub ButtonRead_Click(sender As System.Object, e As System.EventArgs) Handles ButtonRead.Click
         Dim StrOND As String = CbOndate.Text.ToString
         Dim StrCMD As String = CBCommand.Text.ToString
         Dim StrCMT As String = CBComment.Text.ToString

@@ -101,7 +101,7 @@ Public MustInherit Class Desk
     ''' <summary>A new main window, loaded as the program loads it (the licence check fails).</summary>
     Protected Function LoadMainWindow() As CheckTime
         Dim window As New CheckTime()
-        Raise(window, "Form1_Load")
+        Raise(window, "CheckTime_Load")
         Return window
     End Function
 

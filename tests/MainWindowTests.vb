@@ -82,7 +82,7 @@ Public Class MainWindowTests
         AtTheDesk(
             Sub()
                 Dim window = LoadSavingWindow()
-                Raise(window, "readCard_Click_")
+                Raise(window, "readCard_Click_Click")
                 Assert.Equal("1234567890123", window.SNID.Text)
                 Assert.Equal("123456789XXXX", window.mIND.Text)
                 Assert.Equal({"นาย", "สมชาย", "ใจดี", "Mr.", "Somchai", "Jaidee", "ชาย"},
@@ -94,7 +94,7 @@ Public Class MainWindowTests
                 Assert.Equal(New Size(60, 75), window.SPhoto1.Image.Size)
                 Assert.Equal("0001", window.lblCounter.Text)
 
-                Raise(window, "readCard_Click_")
+                Raise(window, "readCard_Click_Click")
                 Assert.Equal("0002", window.lblCounter.Text)
             End Sub)
         Dim rows = Query("SELECT * FROM personal ORDER BY pCounter")
@@ -114,18 +114,18 @@ Public Class MainWindowTests
         AtTheDesk(
             Sub()
                 Dim window = LoadSavingWindow()
-                Raise(window, "readCard_Click_")
+                Raise(window, "readCard_Click_Click")
                 Assert.Equal("NID Error", window.LabelStatus.Text)
                 Assert.Equal("", window.SNID.Text)
 
                 InsertCard(File.ReadAllLines(Path.Combine(ProgramFolder, "testdata", "card.txt"))(0))
-                Raise(window, "readCard_Click_")
+                Raise(window, "readCard_Click_Click")
                 Assert.Equal("NID Error", window.LabelStatus.Text)
                 Assert.Equal("1234567890123", window.SNID.Text)
 
                 InsertCard()
                 window.mCbxReaderList.SelectedIndex = -1
-                Raise(window, "readCard_Click_")
+                Raise(window, "readCard_Click_Click")
                 Assert.Equal("NID Error", window.LabelStatus.Text)
                 Assert.Equal("0000", window.lblCounter.Text)
             End Sub)
@@ -174,7 +174,7 @@ Public Class MainWindowTests
         AtTheDesk(
             Sub()
                 Dim window = LoadMainWindow()
-                Raise(window, "readCard_Click_")
+                Raise(window, "readCard_Click_Click")
                 window.TimeOfRead.Enabled = True
                 Raise(window, "CmdDirector2_Click")
                 Assert.Equal("6", window.lblCase.Text)
@@ -190,13 +190,13 @@ Public Class MainWindowTests
         AtTheDesk(
             Sub()
                 Dim window = LoadMainWindow()
-                Raise(window, "Button3_Click")
+                Raise(window, "Queue_Click")
                 Assert.Equal("A", window.Queue.Text)
                 Assert.Equal("0007", window.lblCounter.Text)
                 Assert.Equal("0008", window.lblreader.Text)
                 Dim letters As New List(Of String)
                 For i As Integer = 1 To 6
-                    Raise(window, "Button3_Click")
+                    Raise(window, "Queue_Click")
                     letters.Add(window.Queue.Text)
                 Next
                 Assert.Equal({"B", "C", "D", "E", "F", "Q"}, letters)
@@ -241,7 +241,7 @@ Public Class MainWindowTests
         AtTheDesk(
             Sub()
                 Dim window = LoadSavingWindow()
-                Raise(window, "readCard_Click_")
+                Raise(window, "readCard_Click_Click")
                 Member(window, "clearscreen")
                 Raise(window, "ReadPict_Click")
                 Assert.Equal("1234567890123", window.mIND.Text)
@@ -278,7 +278,7 @@ Public Class MainWindowTests
         Dim window As New CheckTime()
         window.GetType().GetField("ReadingFg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(window, 1)
         Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
-        Member(window, "Form1_FormClosing", window, closing)
+        Member(window, "CheckTime_FormClosing", window, closing)
         Assert.True(closing.Cancel)
     End Sub
 

@@ -16,7 +16,7 @@ Public Class PrintingTests
                 window.ShowXXXX.Checked = True
                 window.PrintGraphic.Checked = graphic
                 window.PrintText.Checked = Not graphic
-                Raise(window, "readCard_Click_")
+                Raise(window, "readCard_Click_Click")
             End Sub)
         Assert.Empty(Messages.Skip(1))
         Return PrintedJobs().Select(Function(job) PrintedText(job)).ToArray()

@@ -34,7 +34,7 @@ Public Class TableWindowsTests
         AddTwelveVisits()
         AtTheDesk(
             Sub()
-                Raise(New CheckTime(), "CmdTable_Click")
+                Raise(New CheckTime(), "CmdTable1_Click")
                 Dim table = Application.OpenForms.OfType(Of Form2).Single()
                 Assert.Equal(12, table.DataGridView1.Rows.Count)
                 Assert.Equal(25, table.DataGridView1.Rows(0).Height)
@@ -103,7 +103,7 @@ Public Class TableWindowsTests
         AddTwelveVisits()
         AtTheDesk(
             Sub()
-                Raise(New CheckTime(), "Button1_Click")
+                Raise(New CheckTime(), "CmdTable2_Click")
                 Dim log = Application.OpenForms.OfType(Of NurseForm3).Single()
                 Assert.Equal(10, log.DataGridView1.Rows.Count)
                 Assert.Equal("คน12", log.DataGridView1.Rows(0).Cells(2).Value)
@@ -124,13 +124,13 @@ Public Class TableWindowsTests
         AtTheDesk(
             Sub()
                 Dim log As New NurseForm3()
-                Raise(log, "Form2_Load")
+                Raise(log, "NurseForm3_Load")
                 Dim read = Function(onDate As String, command As String, comment As String, rows As Integer)
                                log.CbOndate.Text = onDate
                                log.CBCommand.Text = command
                                log.CBComment.Text = comment
                                log.NumbRecord.Value = rows
-                               Raise(log, "Button1_Click")
+                               Raise(log, "ButtonRead_Click")
                                Return log.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString() & r.Cells(2).Value.ToString()).ToArray()
                            End Function
                 Assert.Equal({"1คน8", "2คน7", "3คน6", "4คน5"}, read(TwoWeeksAgo, "All", "All", 10))
@@ -152,7 +152,7 @@ Public Class TableWindowsTests
         AtTheDesk(
             Sub()
                 Dim log As New NurseForm3()
-                Raise(log, "Form2_Load")
+                Raise(log, "NurseForm3_Load")
                 log.CbOndate.Text = Today
                 log.CBCommand.Text = "ENTER"
                 Raise(log, "BtnExport_Click")
@@ -193,7 +193,7 @@ Public Class TableWindowsTests
         AtTheDesk(
             Sub()
                 Dim log As New NurseForm3()
-                Raise(log, "Form2_Load")
+                Raise(log, "NurseForm3_Load")
                 log.CbOndate.Text = "All"
                 log.NumbRecord.Value = 0
                 Raise(log, "ButtonPrint_Click")
