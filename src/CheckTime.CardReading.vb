@@ -113,7 +113,6 @@ Partial Public Class CheckTime
             AxShockwaveFlash1.Movie = swwsound   'ถ้าไม่ใส่จะโหลดซ้ำตลอดเวลา 25570703
         End If
 
-        ' ################################################################################################### เริ่ม ข้อ 5 Hard Disk 
         filedata = DataPath & "\NIDData.accdb"
         LabelData.Text = filedata
         ' A year above 2557 means the system calendar already counts in the Buddhist era, so no
@@ -460,15 +459,15 @@ Partial Public Class CheckTime
             mIND.Text = CardNIDNum
             xID.Text = CardNIDNum
             LabelXXXXX.Text = CardNIDNum
-            TPrefix.Text = Buf(1)
-            TFirstName.Text = Buf(2)
-            TLastName.Text = Buf(4)
+            TPrefix.Text = Buf(Title_T)
+            TFirstName.Text = Buf(Name_T)
+            TLastName.Text = Buf(Surname_T)
 
             lblClassRoom.Text = "" 'ตัดเลขห้องเรียน
 
-            EPrefix.Text = Buf(5)
-            EFirstName.Text = Buf(6)
-            ELastName.Text = Buf(8)
+            EPrefix.Text = Buf(Title_E)
+            EFirstName.Text = Buf(Name_E)
+            ELastName.Text = Buf(Surname_E)
             ' 25560829 แก้ไข วันที่ให้เป็นปีพศ 
             TBirthday.Text = Mid(Buf(Birth_Date), 7, 2) & "/" & Mid(Buf(Birth_Date), 5, 2) & "/" & Mid(Buf(Birth_Date), 1, 4)
             ' Only "1" gives the first label. Any other value gives the second.
@@ -478,14 +477,14 @@ Partial Public Class CheckTime
                 TSex.Text = "หญิง"
             End If
 
-            THOME_NO.Text = Buf(9)
+            THOME_NO.Text = Buf(Home_No)
             TMoo.Text = cutpre(Buf(Moo))
             TTrok.Text = cutpre(Buf(Trok))
             TSoi.Text = cutpre(Buf(Soi))
             TStreet.Text = cutpre(Buf(Road))
             TTumbol.Text = cutpre(Buf(Tumbon))
             TAmphur.Text = cutpre(Buf(Amphoe))
-            TProvince.Text = cutpre(Buf(16))
+            TProvince.Text = cutpre(Buf(Province))
 
             ' 25560829 แก้ไข วันที่ให้เป็นปีพศ 
             iDate.Text = Mid(Buf(Issue_Date), 7, 2) & "/" & Mid(Buf(Issue_Date), 5, 2) & "/" & Mid(Buf(Issue_Date), 1, 4)
@@ -526,8 +525,6 @@ Partial Public Class CheckTime
             ' The number is advanced before savedata(0), only for reads that reached this point.
             NIDnRound = NIDnRound + 1
             lblCounter.Text = zero4(NIDnRound)
-
-            ' My Part
 
             StringTime = LblTimer.Text.Trim & "  " & LblDate.Text.Trim
 
@@ -586,9 +583,8 @@ Partial Public Class CheckTime
 
 #Region "ตัดเอาเฉพาะข้อความที่ต้องการ"
     Public Function z2s(ByVal i As Integer) As String
-        ' Adds a single "0" only when i is below Moo. Moo is also used as a card field index, so
-        ' changing it affects both uses.
-        If i < Moo Then
+        ' Adds a single "0" only when i is below 10.
+        If i < 10 Then
             z2s = "0" & i
         Else
             z2s = i

@@ -93,7 +93,7 @@ Partial Public Class CheckTime
 
             Dim stringTimes As String
 
-            Dim tTime(Trok - 1) As String 'get time
+            Dim tTime(10) As String 'get time
             ' The timestamp year always has 543 added, unlike the date label, which only adds it
             ' for years up to 2557.
             tTime(0) = z2s(Year(Now) + 543)
@@ -106,7 +106,7 @@ Partial Public Class CheckTime
             tTime(7) = ":"
             tTime(8) = z2s(Minute(Now()))
             tTime(9) = ":"
-            tTime(Moo) = z2s(Second(Now()))
+            tTime(10) = z2s(Second(Now()))
             stringTimes = String.Concat(tTime)
 
 
@@ -278,8 +278,6 @@ Partial Public Class CheckTime
         lblCase.Text = "5"
         LabelStatus.Text = "สถานะ : กำลังอ่านบัตร ..."
         clearscreen()
-        Dim sel As Integer
-        sel = mCbxReaderList.SelectedIndex
     End Sub
 
     Private Sub CmdDirector2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdDirector2.Click
@@ -291,8 +289,6 @@ Partial Public Class CheckTime
         lblCase.Text = "6"
         LabelStatus.Text = "สถานะ : กำลังอ่านบัตร ..."
         clearscreen()
-        Dim sel As Integer
-        sel = mCbxReaderList.SelectedIndex
     End Sub
     Private Sub CmdDirector3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdDirector3.Click
 
@@ -304,8 +300,6 @@ Partial Public Class CheckTime
         lblCase.Text = "7"
         LabelStatus.Text = "สถานะ : กำลังอ่านบัตร ..."
         clearscreen()
-        Dim sel As Integer
-        sel = mCbxReaderList.SelectedIndex
 
     End Sub
 
@@ -318,8 +312,6 @@ Partial Public Class CheckTime
         lblCase.Text = "8"
         LabelStatus.Text = "สถานะ : กำลังอ่านบัตร ..."
         clearscreen()
-        Dim sel As Integer
-        sel = mCbxReaderList.SelectedIndex
     End Sub
 
 
@@ -647,7 +639,7 @@ Partial Public Class CheckTime
             File.Copy(xLogo, xTarget)
         End If
         ' Substring(16, 4) needs StringTime to be at least 20 characters long, or this throws.
-        xTime = StringTime.Substring(16, 4) & StringTime.Substring(Road, 2) & StringTime.Substring(Moo, 2) & _
+        xTime = StringTime.Substring(16, 4) & StringTime.Substring(13, 2) & StringTime.Substring(10, 2) & _
                 StringTime.Substring(0, 2) & StringTime.Substring(3, 2) & StringTime.Substring(6, 2)
 
 

@@ -57,9 +57,6 @@ Public Class Form2
         constr = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & filedata & ";Jet OLEDB:Database Password=DB_PASSWORD;Persist Security Info=False"
         Dim oleConn As New System.Data.OleDb.OleDbConnection(constr)
         Dim oleCmd As New System.Data.OleDb.OleDbCommand
-        Dim n As Integer
-
-        n = 1
         oleCmd.Connection = oleConn
         oleCmd.CommandType = CommandType.Text
         ' Both ends are inclusive. If the first number is greater than the second, no rows match
@@ -145,9 +142,6 @@ Public Class Form2
             constr = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & filedata & ";Jet OLEDB:Database Password=DB_PASSWORD;Persist Security Info=False"
             Dim oleConn As New System.Data.OleDb.OleDbConnection(constr)
             Dim oleCmd As New System.Data.OleDb.OleDbCommand
-            Dim n As Integer
-
-            n = 1
             oleCmd.Connection = oleConn
             oleCmd.CommandType = CommandType.Text
             ' With no WHERE clause, every row of personal is removed.
@@ -170,7 +164,7 @@ Public Class Form2
             Dim DT As DataTable = New DataTable
 
             For w_index As Integer = 0 To DGV.ColumnCount - 1
-                DT.Columns.Add(DGV.Columns(w_index).Name.ToString)
+                DT.Columns.Add(DGV.Columns(w_index).Name)
             Next
             Dim DR As DataRow
             For w_index As Integer = 0 To DGV.Rows.Count - 1
@@ -179,7 +173,7 @@ Public Class Form2
                     Try
                         ' A cell whose Value is Nothing throws on ToString. The empty Catch leaves
                         ' that field unset, and the row is still added.
-                        DR(DT.Columns(w_Cindex).ColumnName.ToString) = DGV.Rows(w_index).Cells(w_Cindex).Value.ToString
+                        DR(DT.Columns(w_Cindex).ColumnName) = DGV.Rows(w_index).Cells(w_Cindex).Value.ToString
                     Catch ex As Exception
                     End Try
                 Next

@@ -67,7 +67,6 @@ Public Class NurseForm3
 
         Dim DataT As DataTable = DataRs.Tables("personal")
         Label1.Text = "ระเบียนการใช้ห้องพยาบาลล่าสุด จำนวน " + DataT.Rows.Count.ToString + " ระเบียน"
-        Dim cou As Integer = 0
         Dim tot As Integer = DataT.Rows.Count
 
         If tot > 0 Then
@@ -138,7 +137,7 @@ Public Class NurseForm3
         DataAdapterY.Fill(DataRSY, "personaly")
         DConnY.Close()
         Dim DataTY As DataTable = DataRSY.Tables("personaly")
-        CBONDATE.Items.Add("All")
+        CbOndate.Items.Add("All")
         Dim DS(DataTY.Rows.Count - 1) As String
         Dim DSR As String
         For i As Integer = 0 To DataTY.Rows.Count - 1
@@ -154,9 +153,9 @@ Public Class NurseForm3
         ' Walking the sorted array backwards lists the newest date first, turned back into
         ' dd/MM/yyyy so items match the stored OnDate text used as the filter parameter.
         For i As Integer = DataTY.Rows.Count - 1 To 0 Step -1
-            DSR = DS(i).ToString.Substring(6, 2) & "/" & DS(i).ToString.Substring(4, 2) & "/" & DS(i).ToString.Substring(0, 4)
+            DSR = DS(i).Substring(6, 2) & "/" & DS(i).Substring(4, 2) & "/" & DS(i).Substring(0, 4)
 
-            CBONDATE.Items.Add(DSR)
+            CbOndate.Items.Add(DSR)
 
         Next
 
@@ -169,13 +168,13 @@ Public Class NurseForm3
             OKST = z2s(DateTime.Now.Day) + "/" + z2s(DateTime.Now.Month) + "/" + z2s(DateTime.Now.Year + 543)
         End If
 
-        strr = cbonDATE.FindString(OKST)
+        strr = CbOndate.FindString(OKST)
         ' FindString returns -1 when nothing matches and index 0 is "All", so only a real date
         ' match above 0 is selected; anything else falls back to "All".
         If strr > 0 Then
             CbOndate.SelectedIndex = strr
         Else
-            strr = cbonDATE.FindString("All")
+            strr = CbOndate.FindString("All")
             CbOndate.SelectedIndex = strr
         End If
 
@@ -245,7 +244,7 @@ Public Class NurseForm3
 
             DT_EXCEL = New DataTable()
             For j = 0 To DGV.ColumnCount - 1
-                DT_EXCEL.Columns.Add(DGV.Columns(j).Name.ToString())
+                DT_EXCEL.Columns.Add(DGV.Columns(j).Name)
             Next
             For i = 0 To DGV.Rows.Count - 1
                 R = DT_EXCEL.NewRow()
@@ -253,7 +252,7 @@ Public Class NurseForm3
                     ' A cell whose Value is Nothing throws on ToString; the exception is swallowed
                     ' and that cell stays empty in the exported row.
                     Try
-                        R(DT_EXCEL.Columns(j).ColumnName.ToString) = DGV.Rows(i).Cells(j).Value.ToString
+                        R(DT_EXCEL.Columns(j).ColumnName) = DGV.Rows(i).Cells(j).Value.ToString
                     Catch ex As Exception
                     End Try
                 Next
@@ -294,9 +293,9 @@ Public Class NurseForm3
         DATAGRIDVIEW_TO_XML(Me.DataGridView1)
         Dim FileToSave As String
         FileToSave = Application.StartupPath() + "\" + Me.z2s(DateTime.Now.Day) + z2s(DateTime.Now.Month) + z2s(DateTime.Now.Year) + "-" + z2s(DateTime.Now.Hour) + z2s(DateTime.Now.Minute) + z2s(DateTime.Now.Second) + ".XLS"
-        Dim StrOND As String = CbOndate.Text.ToString
-        Dim StrCMD As String = CBCommand.Text.ToString
-        Dim StrCMT As String = CBComment.Text.ToString
+        Dim StrOND As String = CbOndate.Text
+        Dim StrCMD As String = CBCommand.Text
+        Dim StrCMT As String = CBComment.Text
 
         Dim ETXt As String = ""
         Dim EQLCmd As String = ""
@@ -359,9 +358,9 @@ Public Class NurseForm3
     End Sub
 
     Private Sub ButtonRead_Click(sender As System.Object, e As System.EventArgs) Handles ButtonRead.Click
-        Dim StrOND As String = CbOndate.Text.ToString
-        Dim StrCMD As String = CBCommand.Text.ToString
-        Dim StrCMT As String = CBComment.Text.ToString
+        Dim StrOND As String = CbOndate.Text
+        Dim StrCMD As String = CBCommand.Text
+        Dim StrCMT As String = CBComment.Text
         Dim EQLCmd As String = ""
         Dim QryParams As New List(Of String)
 
@@ -520,7 +519,7 @@ Public Class NurseForm3
             Dim D0 As DataRow = DataT.Rows(0)
             ' The grid is rebound, rows highlighted and the sound played only when the first value
             ' differs from LabelFrom; the old LabelFrom value moves to LabelTo.
-            If D0(0).ToString.Trim <> LabelFrom.Text.ToString.Trim Then
+            If D0(0).ToString.Trim <> LabelFrom.Text.Trim Then
 
                 LabelTo.Text = LabelFrom.Text
                 LabelFrom.Text = D0(0).ToString.Trim
@@ -560,7 +559,7 @@ Public Class NurseForm3
 
                 For cou = 0 To tot - 1
                     ' This comparison is between strings, not numbers.
-                    If DataT.Rows(cou).Item(0).ToString.Trim > LabelTo.Text.ToString.Trim Then
+                    If DataT.Rows(cou).Item(0).ToString.Trim > LabelTo.Text.Trim Then
                         DataGridView1.Rows(cou).Selected = True
                     End If
 
@@ -586,9 +585,9 @@ Public Class NurseForm3
         Dim MOD1 As Integer
         Dim Line1 As String
 
-        Dim StrOND As String = CbOndate.Text.ToString
-        Dim StrCMD As String = CBCommand.Text.ToString
-        Dim StrCMT As String = CBComment.Text.ToString
+        Dim StrOND As String = CbOndate.Text
+        Dim StrCMD As String = CBCommand.Text
+        Dim StrCMT As String = CBComment.Text
 
         Dim ETXt As String = ""
         Dim EQLCmd As String = ""
