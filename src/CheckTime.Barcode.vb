@@ -470,7 +470,7 @@ Partial Public Class CheckTime
         LabelStatus.Text = "คนต่อไป:อ่านบัตรบาร์โคดหรือพิมพ์รหัสแล้วกด Enter"
         BarCodeBox.Focus()
     End Sub
-    Private Sub TimerOfBarCode_Tick(sender As System.Object, e As System.EventArgs) Handles TimeOfBarCode.Tick
+    Private Sub TimeOfBarCode_Tick(sender As System.Object, e As System.EventArgs) Handles TimeOfBarCode.Tick
         ' Stops the timer so no tick fires during the save. BarCodeSave_Click also disables it, so
         ' it is turned back on here before starting the next scan.
         TimeOfBarCode.Enabled = False

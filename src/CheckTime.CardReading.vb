@@ -17,7 +17,7 @@ Partial Public Class CheckTime
         Dim ScreenMessage As String
         Dim filephoto1 As String
         Dim filephoto2 As String
-        Dim swwsound As String = ""
+        Dim swfmovie As String = ""
         Dim connstr As String
         Dim sqlstr As String
         Dim myConn As OleDbConnection
@@ -108,9 +108,9 @@ Partial Public Class CheckTime
 
         AxShockwaveFlash1.Height = 300
         AxShockwaveFlash1.Width = 300
-        swwsound = Application.StartupPath & "\watcht.swf"
-        If System.IO.File.Exists(swwsound) = True Then
-            AxShockwaveFlash1.Movie = swwsound   'ถ้าไม่ใส่จะโหลดซ้ำตลอดเวลา 25570703
+        swfmovie = Application.StartupPath & "\watcht.swf"
+        If System.IO.File.Exists(swfmovie) = True Then
+            AxShockwaveFlash1.Movie = swfmovie   'ถ้าไม่ใส่จะโหลดซ้ำตลอดเวลา 25570703
         End If
 
         filedata = DataPath & "\NIDData.accdb"

@@ -185,7 +185,7 @@ Partial Public Class CheckTime
         TimeOfRead.Enabled = True
     End Sub
 
-    Private Sub SPhoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SPhoto1.Click
+    Private Sub SPhoto1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SPhoto1.Click
         ' Same pause around a manual read started by clicking the photo; auto-read resumes only
         ' while the slider sets an interval.
         TimeOfRead.Enabled = False
@@ -203,13 +203,13 @@ Partial Public Class CheckTime
 #Region "Find Computer Name"
 
     Private Sub ReadPict_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadPict.Click
-        Dim xDataPah As String = Application.StartupPath
+        Dim xDataPath As String = Application.StartupPath
         Dim xPathFile As String = Application.StartupPath & "\datapath.txt"
         ' datapath.txt, when present, replaces the startup folder as the database location.
         If File.Exists(xPathFile) Then
-            xDataPah = My.Computer.FileSystem.ReadAllText(xPathFile).Trim
+            xDataPath = My.Computer.FileSystem.ReadAllText(xPathFile).Trim
         End If
-        filedata = xDataPah + "\" + "NIDData.accdb"
+        filedata = xDataPath + "\" + "NIDData.accdb"
         ' Takes the newest row by pcounter. An empty table shows nothing.
         Dim Sqlstring As String = "SELECT top 1 * FROM personal ORDER BY pcounter DESC"
         Dim ConnectionString As String
@@ -418,36 +418,36 @@ Partial Public Class CheckTime
 
         y = Queue.Text.Trim + lblCounter.Text.Trim
         x = y.Length
-        Dim aaa As String
+        Dim queuePad As String
         ' Centres the text on a 33-character line. The halved value is rounded to even when
         ' converted to Integer, so a length of 4 gives 14 spaces and a length of 6 also gives 14.
         ' Text longer than 33 characters makes the count negative, and New String throws.
-        aaa = New String(" "c, ((33 - x) / 2))
-        TextToPrint = TextToPrint + aaa + y + Environment.NewLine
+        queuePad = New String(" "c, ((33 - x) / 2))
+        TextToPrint = TextToPrint + queuePad + y + Environment.NewLine
 
         y = schname.Text.Trim
         x = y.Length
-        Dim bbb As String
-        bbb = New String(" "c, ((33 - x) / 2))
-        TextToPrint = TextToPrint + bbb + y + Environment.NewLine
+        Dim schoolPad As String
+        schoolPad = New String(" "c, ((33 - x) / 2))
+        TextToPrint = TextToPrint + schoolPad + y + Environment.NewLine
 
         y = TPrefix.Text.Trim + TFirstName.Text.Trim + "  " + TLastName.Text.Trim
         x = y.Length
-        Dim ccc As String
-        ccc = New String(" "c, ((33 - x) / 2))
-        TextToPrint = TextToPrint + ccc + y + Environment.NewLine
+        Dim namePad As String
+        namePad = New String(" "c, ((33 - x) / 2))
+        TextToPrint = TextToPrint + namePad + y + Environment.NewLine
 
         y = xID.Text
         x = y.Length
-        Dim ddd As String
-        ddd = New String(" "c, ((33 - x) / 2))
-        TextToPrint = TextToPrint + ddd + y + Environment.NewLine
+        Dim idPad As String
+        idPad = New String(" "c, ((33 - x) / 2))
+        TextToPrint = TextToPrint + idPad + y + Environment.NewLine
 
         y = "*****"
         x = y.Length
-        Dim eee As String
-        eee = New String(" "c, ((33 - x) / 2))
-        TextToPrint = TextToPrint + eee + y + Environment.NewLine
+        Dim starsPad As String
+        starsPad = New String(" "c, ((33 - x) / 2))
+        TextToPrint = TextToPrint + starsPad + y + Environment.NewLine
     End Sub
 
     Sub ItemsToBePrinted()

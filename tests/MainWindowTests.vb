@@ -216,7 +216,7 @@ Public Class MainWindowTests
                 Raise(window, "StopAuto_Click")
                 Assert.False(window.TimeOfRead.Enabled)
                 Assert.Equal(0, window.TimerScroll.Value)
-                Raise(window, "SPhoto_Click")
+                Raise(window, "SPhoto1_Click")
                 Assert.False(window.TimeOfRead.Enabled)
             End Sub)
     End Sub
